@@ -67,7 +67,7 @@ Public Class InstallLocation
         Button3.Text = "Select / View Locations (" & InstallData.Locs.Length & ")"
     End Sub
 #Region " SetupPage "
-    Public Event GoNext() Implements SetupPage.GoNext
+    Public Event GoNext(ByVal Page As System.Windows.Forms.Form) Implements SetupPage.GoNext
     Private LastPage As Object
     Public Function GetLastPage() As System.Windows.Forms.Form Implements SetupPage.GetLastPage
         Return LastPage

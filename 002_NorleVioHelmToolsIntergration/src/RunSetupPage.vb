@@ -20,7 +20,7 @@ Public Class RunSetupPage
     End Sub
 
 #Region " SetupPage "
-    Public Event GoNext() Implements SetupPage.GoNext
+    Public Event GoNext(ByVal Page As System.Windows.Forms.Form) Implements SetupPage.GoNext
     Public Function GetLastPage() As System.Windows.Forms.Form Implements SetupPage.GetLastPage
         Return Nothing
     End Function
@@ -57,7 +57,7 @@ Public Class RunSetupPage
         End While
         ' Leaves the final output on screen for 2.5 seconds before moving on.
         System.Threading.Thread.Sleep(2500)
-        RaiseEvent GoNext()
+        RaiseEvent GoNext(Me)
     End Sub
 
     Private Sub Output(ByVal Text As String)
