@@ -47,7 +47,7 @@ Partial Class InstallLocation
         '
         Me.Button2.Location = New System.Drawing.Point(392, 96)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(73, 21)
+        Me.Button2.Size = New System.Drawing.Size(73, 23)
         Me.Button2.TabIndex = 15
         Me.Button2.Text = "Browse.."
         '

@@ -82,7 +82,7 @@ Partial Class Main
         '
         Me.Button3.Location = New System.Drawing.Point(408, 320)
         Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(80, 21)
+        Me.Button3.Size = New System.Drawing.Size(80, 23)
         Me.Button3.TabIndex = 21
         Me.Button3.Text = "Next >"
         '
@@ -90,7 +90,7 @@ Partial Class Main
         '
         Me.Button1.Location = New System.Drawing.Point(320, 320)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(80, 21)
+        Me.Button1.Size = New System.Drawing.Size(80, 23)
         Me.Button1.TabIndex = 26
         Me.Button1.Text = "< Back"
         '
