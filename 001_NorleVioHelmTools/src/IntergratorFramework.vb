@@ -84,9 +84,9 @@ Public MustInherit Class Intergrator
             BR = vbCrLf
         End If
 
-        ' Strips any earlier copy of the inserted text first, so reinstalling never duplicates
-        ' it and uninstalling only removes it.
-        Data = Data.Replace(ReplaceString, "")
+        ' Strips any earlier copy of the inserted text, with the line break put beside it, first,
+        ' so reinstalling never duplicates it and uninstalling restores the original text.
+        Data = Data.Replace(IIf(Before, ReplaceString & BR, BR & ReplaceString), "")
 
         If Not Uninstall Then
             If Not Before Then

@@ -48,9 +48,9 @@ Public Class PHT_SSP2
         Dim l_replace As String = "SSPPage"
         Dim l_search As String = "Set rsStats = oStats.Search(Username, Password, , DomainID, , SVRCT_SMARTERSTATS2)" & vbCrLf
 
-        ' Removing every existing marker first stops repeated installs from stacking copies. On
-        ' uninstall, this removal is the whole change.
-        s_2 = s_2.Replace(l_replace, "")
+        ' Removing every existing marker, with the line breaks inserted around it, first stops
+        ' repeated installs from stacking copies. On uninstall, this removal is the whole change.
+        s_2 = s_2.Replace(vbCrLf & l_replace & vbCrLf, "")
 
         If Not Uninstall Then
             ' The search text ends in CRLF, so the match becomes "...SMARTERSTATS2)" CRLF CRLF
