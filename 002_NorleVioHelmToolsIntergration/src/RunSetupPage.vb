@@ -61,6 +61,11 @@ Public Class RunSetupPage
     End Sub
 
     Private Sub Output(ByVal Text As String)
+        ' Module output arrives on the setup thread, and the list belongs to the page's thread.
+        If Me.InvokeRequired Then
+            Me.Invoke(New Intergrators.OutputTextEventHandler(AddressOf Output), Text)
+            Return
+        End If
         ListBox1.Items.Add(Text)
         ListBox1.SelectedIndex = ListBox1.Items.Count - 1
         Application.DoEvents()
