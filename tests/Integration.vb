@@ -43,7 +43,11 @@ Module Integration
     End Function
 
     Public Function ThemePaths(ByVal Helm As String) As String()
-        Return New String() {Helm & "Control Panel/interfaces/Classic", Helm & "Control Panel/interfaces/Standard"}
+        Dim Paths As New ArrayList
+        For Each Theme As String In Themes
+            Paths.Add(Helm & "Control Panel/interfaces/" & Theme)
+        Next
+        Return Paths.ToArray(GetType(String))
     End Function
 
 End Module
