@@ -23,6 +23,15 @@ Public Class IntergratorsTests
         Assert.True(Loaded.CheckSelected())
     End Sub
 
+    <Fact()> Public Sub AThemeFolderGivenWithNoTrailingSlashIsBackedUpUnderItsName()
+        Dim Helm As String = NewHelm()
+        ThemeAddOn.Backups = Location
+        Dim AddOn As New ThemeAddOn
+        AddOn.Install((Helm & "Control Panel/interfaces/Classic").Replace("/", "\"))
+        Assert.Equal(Original("interfaces/Classic/POP3.asp").Replace("<%", "<%" & vbCrLf & "' theme"), Text(Helm & "Control Panel/interfaces/Classic/POP3.asp"))
+        Assert.Equal(Original("interfaces/Classic/POP3.asp"), Text(Location & "Classic/POP3.asp"))
+    End Sub
+
     <Fact()> Public Sub InstallingTwiceEditsOnceAndBacksUpEveryVersion()
         Dim Helm As String = NewHelm()
         Dim Modules As Intergrators = AllModules()
@@ -53,6 +62,40 @@ Public Class IntergratorsTests
         AssertIntegrated(Helm)
         Run("UNINSTALL", "autodetect")
         AssertOriginal(Helm)
+    End Sub
+
+End Class
+''' <summary>
+''' An add-on module of another product: it edits a theme's POP3.asp through the framework.
+''' </summary>
+Public Class ThemeAddOn
+    Inherits MainIntergrator
+
+    Public Shared Backups As String
+
+    Public Overrides ReadOnly Property ID() As String
+        Get
+            Return "theme"
+        End Get
+    End Property
+
+    Public Overrides ReadOnly Property Title() As String
+        Get
+            Return "Theme add-on"
+        End Get
+    End Property
+
+    Protected Overrides ReadOnly Property BackupPath() As String
+        Get
+            Return Backups
+        End Get
+    End Property
+
+    Public Overrides Sub Install(ByVal CPPath As String)
+        SimpleIntergrate("POP3.asp", CPPath, "<%", "' theme", False)
+    End Sub
+
+    Public Overrides Sub Uninstall(ByVal CPPath As String)
     End Sub
 
 End Class

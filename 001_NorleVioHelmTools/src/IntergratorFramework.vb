@@ -39,6 +39,7 @@ Public MustInherit Class Intergrator
         Dim BackupDir, BackupLoc As String
 
         If BackupPath.Trim.Length = 0 Then Exit Sub
+        CPPath = EnsureSlash(CPPath)
 
         Dim i As Integer = InStr(CPPath, "interfaces\")
 
