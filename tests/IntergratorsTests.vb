@@ -23,6 +23,21 @@ Public Class IntergratorsTests
         Assert.True(Loaded.CheckSelected())
     End Sub
 
+    <Fact()> Public Sub ADependencyThatNoLoadedDllHoldsIsNotAskedFor()
+        Dim Loaded As New Intergrators(New FileInfo(Base & "HelmTools.Tests.dll"))
+        For Each Module1 As Intergrator In Loaded.GetIntergrators
+            Loaded.SetSelected(Module1)
+        Next
+        Assert.True(Loaded.CheckSelected())
+    End Sub
+
+    <Fact()> Public Sub ClearingASelectionOfAllKeepsTheLoadedModules()
+        Dim Loaded As New Intergrators(New FileInfo(Product & "pht_ssp.dll"))
+        Loaded.AddAll()
+        Loaded.ClearSelected()
+        Assert.Equal(3, Loaded.GetIntergrators.Count)
+    End Sub
+
     <Fact()> Public Sub AThemeFolderGivenWithNoTrailingSlashIsBackedUpUnderItsName()
         Dim Helm As String = NewHelm()
         ThemeAddOn.Backups = Location
@@ -66,12 +81,17 @@ Public Class IntergratorsTests
 
 End Class
 ''' <summary>
-''' An add-on module of another product: it edits a theme's POP3.asp through the framework.
+''' An add-on module of another product: it edits a theme's POP3.asp through the framework, and needs
+''' a module that no loaded DLL holds.
 ''' </summary>
 Public Class ThemeAddOn
     Inherits MainIntergrator
 
     Public Shared Backups As String
+
+    Public Sub New()
+        AddDep("elsewhere")
+    End Sub
 
     Public Overrides ReadOnly Property ID() As String
         Get

@@ -29,6 +29,7 @@ Public Class InstallLocation
             HelmKey = WhaKey.OpenSubKey("Helm")
             InstallKey = HelmKey.OpenSubKey("SystemSettings")
             Installpath = CType(InstallKey.GetValue("InstalLocation"), String)
+            InstallKey.Close() : HelmKey.Close() : WhaKey.Close() : SoftKey.Close()
             If Not IO.Directory.Exists(Installpath) Then
                 'make sure we are not imposing on someones registry settings
                 Installpath = Installpath.Substring(0, 1) & ":\Program Files\WebHost Automation\Helm\"
@@ -149,6 +150,7 @@ Public Class InstallLocation
         For Each Item In Dialog.ListBox1.Items
             InstallData.AddLoc(Item)
         Next
+        Dialog.Dispose()
     End Sub
 
     Private Sub InstallLocation_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

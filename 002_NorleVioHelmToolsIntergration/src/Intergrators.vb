@@ -46,6 +46,7 @@ Public Class Intergrators
             Catch
             End Try
         Next
+        Key4.Close() : Key3.Close() : Key2.Close() : Key.Close()
     End Sub
     ''' <summary>
     ''' Loads the modules of one DLL only, with no registry scan.
@@ -87,9 +88,11 @@ Public Class Intergrators
         _SelectedIntergrators.Add(Sel.ID, Sel)
     End Sub
     Public Sub AddAll()
-        ' This shares the loaded dictionary rather than copying it, so later changes to the
-        ' selection act on the loaded set as well.
-        _SelectedIntergrators = _Intergrators
+        ' A copy of the loaded set, so later changes to the selection leave the loaded set whole.
+        _SelectedIntergrators = New ListDictionary
+        For Each Key As String In _Intergrators.Keys
+            _SelectedIntergrators.Add(Key, _Intergrators(Key))
+        Next
     End Sub
     ''' <summary>
     ''' Only the direct dependencies of selected modules are checked. Modules added here are not
@@ -102,8 +105,8 @@ Public Class Intergrators
             Dim cur As String
             For Each cur In CurInt.Dependancies
                 ' The Addition check keeps a dependency listed once when several selected
-                ' modules need it.
-                If Not _SelectedIntergrators.Contains(cur) AndAlso Not Addition.Contains(_Intergrators(cur)) Then Addition.Add(_Intergrators(cur))
+                ' modules need it. A dependency that no loaded DLL holds cannot be added.
+                If _Intergrators.Contains(cur) AndAlso Not _SelectedIntergrators.Contains(cur) AndAlso Not Addition.Contains(_Intergrators(cur)) Then Addition.Add(_Intergrators(cur))
             Next
         Next
         If Addition.Count > 0 Then

@@ -34,7 +34,12 @@ Public Class Main
         NewPage.Size = PagePanel.Size
         NewPage.Location = PagePanel.Location
         Me.SuspendLayout()
-        If Not CurrentPage Is Nothing Then Me.Controls.Remove(CurrentPage)
+        If Not CurrentPage Is Nothing Then
+            Me.Controls.Remove(CurrentPage)
+            RemoveHandler CType(CurrentPage, SetupPage).GoNext, AddressOf GoNext
+            ' The old page is kept only if it is shown again or the new page can go back to it.
+            If Not CurrentPage Is NewPage AndAlso Not CurrentPage Is CType(NewPage, SetupPage).GetLastPage Then CurrentPage.Dispose()
+        End If
         Me.Controls.Add(NewPage)
         ' Every page must be a SetupPage, or this cast throws.
         Dim ws As SetupPage = NewPage
@@ -87,6 +92,8 @@ Public Class Main
 
     Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel2.Paint, Panel3.Paint
         Dim con As Control = sender
-        e.Graphics.DrawLine(New Pen(Color.FromArgb(128, 128, 128)), 0, con.Height - 2, con.Width, con.Height - 2)
+        Using LinePen As New Pen(Color.FromArgb(128, 128, 128))
+            e.Graphics.DrawLine(LinePen, 0, con.Height - 2, con.Width, con.Height - 2)
+        End Using
     End Sub
 End Class

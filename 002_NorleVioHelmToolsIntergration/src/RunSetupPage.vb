@@ -88,5 +88,6 @@ Public Class RunSetupPage
         ElseIf Intergrator = "man" Then
 
         End If
+        RemoveHandler InstallData.Intergrators.OutputText, AddressOf Output
     End Sub
 End Class
