@@ -15,7 +15,7 @@
             Dim HelmObject As Object = CreateObject("HELM.CStatsInstal")
             Dim RecordSet As Object = HelmObject.Search(HelmUsername, HelmPassword, , DomainId, , 27)
 
-            If (RecordSet.EOF) Then Throw New Exception("Unable to locate statistics")
+            If (RecordSet.EOF) Then RecordSet.Close() : Throw New Exception("Unable to locate statistics")
 
             Dim ServiceSetId As Integer = RecordSet("ServiceSetId").Value()
             RecordSet.Close()
@@ -35,71 +35,74 @@
             Dim ProductVersion As String
             Dim NewVersion As String
 
-            While Not ServiceRecordSet.EOF
+            Try
+                While Not ServiceRecordSet.EOF
 
-                ServiceProperty = CreateObject("HELM.CServiceProperty")
-                DomainProperty = CreateObject("HELM.CDomainProperty")
+                    ServiceProperty = CreateObject("HELM.CServiceProperty")
+                    DomainProperty = CreateObject("HELM.CDomainProperty")
 
-                RecordSetUsername = ServiceProperty.SearchValueEx(CInt(ServiceRecordSet("ServiceId").Value()), "StatsAdminUsername")
+                    RecordSetUsername = ServiceProperty.SearchValueEx(CInt(ServiceRecordSet("ServiceId").Value()), "StatsAdminUsername")
 
-                RecordSetPassword = ServiceProperty.SearchValueEx(CInt(ServiceRecordSet("ServiceId").Value()), "StatsAdminPassword", , , True)
+                    RecordSetPassword = ServiceProperty.SearchValueEx(CInt(ServiceRecordSet("ServiceId").Value()), "StatsAdminPassword", , , True)
 
-                Port = ServiceProperty.SearchValueEx(CInt(ServiceRecordSet("ServiceId").Value()), "StatsServerPort")
+                    Port = ServiceProperty.SearchValueEx(CInt(ServiceRecordSet("ServiceId").Value()), "StatsServerPort")
 
-                Server = ServiceRecordSet("ServerIPAddress").Value()
+                    Server = ServiceRecordSet("ServerIPAddress").Value()
 
-                StatsServerIP = ServiceProperty.SearchValueEx(CInt(ServiceRecordSet("ServiceId").Value()), "StatsServerIP")
-
-
-                URL = "http://" & Server & ":" & Port & "/Services/"
+                    StatsServerIP = ServiceProperty.SearchValueEx(CInt(ServiceRecordSet("ServiceId").Value()), "StatsServerIP")
 
 
-                Dim InfoService As New NorleVio.HelmTools.SSP.SmarterStats.ProductInfo.ProductInfo
-                InfoService.Url = URL & "ProductInfo.asmx"
-                Try
-                    ProductVersion = InfoService.GetProductInfo(RecordSetUsername, RecordSetPassword).ProductVersion
-                Catch
+                    URL = "http://" & Server & ":" & Port & "/Services/"
+
+
+                    Dim InfoService As New NorleVio.HelmTools.SSP.SmarterStats.ProductInfo.ProductInfo
+                    InfoService.Url = URL & "ProductInfo.asmx"
                     Try
-                        URL = "http://" & StatsServerIP & ":" & Port & "/Services/"
-                        InfoService.Url = URL & "ProductInfo.asmx"
-                        NewVersion = InfoService.GetProductInfo(RecordSetUsername, RecordSetPassword).ProductVersion
-
+                        ProductVersion = InfoService.GetProductInfo(RecordSetUsername, RecordSetPassword).ProductVersion
                     Catch
-                        Throw New Exception("Unable to find a working URL!")
+                        Try
+                            URL = "http://" & StatsServerIP & ":" & Port & "/Services/"
+                            InfoService.Url = URL & "ProductInfo.asmx"
+                            NewVersion = InfoService.GetProductInfo(RecordSetUsername, RecordSetPassword).ProductVersion
+
+                        Catch
+                            Throw New Exception("Unable to find a working URL!")
+                        End Try
+
                     End Try
 
-                End Try
+
+                    Dim SmarterStatsSiteId As Integer = -1
+
+                    Try
+                        SmarterStatsSiteId = DomainProperty.SearchEx(DomainId, "SmarterStatsSiteId")
+                    Catch
+                        Dim SiteAdminService As New NorleVio.HelmTools.SSP.SmarterStats.SiteAdmin.SiteAdmin
+                        SiteAdminService.Url = URL & "SiteAdmin.asmx"
+                        Dim SmarterStatsSites As NorleVio.HelmTools.SSP.SmarterStats.SiteAdmin.SiteInfoArrayResult = SiteAdminService.GetAllSites(RecordSetUsername, RecordSetPassword, False)
+                        For Each SiteInfo As NorleVio.HelmTools.SSP.SmarterStats.SiteAdmin.SiteInfo In SmarterStatsSites.Sites
+                            If (SiteInfo.DomainName.ToLower = DomainName.ToLower) Then
+                                SmarterStatsSiteId = SiteInfo.SiteID
+                                Exit For
+                            End If
+                        Next
+
+                        If (SmarterStatsSiteId = -1) Then Throw New Exception("Unable to get Site Id for this site!")
+                    End Try
 
 
-                Dim SmarterStatsSiteId As Integer = -1
+                    Dim Service2Service As New NorleVio.HelmTools.SSP.SmarterStats.UserAdmin.UserAdmin
+                    Service2Service.Url = URL & "UserAdmin.asmx"
+                    Service2Service.UpdateUser(RecordSetUsername, RecordSetPassword, SmarterStatsSiteId, "SITEADMIN", NewPassword, "siteadmin", "siteadmin", True)
 
-                Try
-                    SmarterStatsSiteId = DomainProperty.SearchEx(DomainId, "SmarterStatsSiteId")
-                Catch
-                    Dim SiteAdminService As New NorleVio.HelmTools.SSP.SmarterStats.SiteAdmin.SiteAdmin
-                    SiteAdminService.Url = URL & "SiteAdmin.asmx"
-                    Dim SmarterStatsSites As NorleVio.HelmTools.SSP.SmarterStats.SiteAdmin.SiteInfoArrayResult = SiteAdminService.GetAllSites(RecordSetUsername, RecordSetPassword, False)
-                    For Each SiteInfo As NorleVio.HelmTools.SSP.SmarterStats.SiteAdmin.SiteInfo In SmarterStatsSites.Sites
-                        If (SiteInfo.DomainName.ToLower = DomainName.ToLower) Then
-                            SmarterStatsSiteId = SiteInfo.SiteID
-                            Exit For
-                        End If
-                    Next
-
-                    If (SmarterStatsSiteId = -1) Then Throw New Exception("Unable to get Site Id for this site!")
-                End Try
+                    ServiceRecordSet.MoveNext()
 
 
-                Dim Service2Service As New NorleVio.HelmTools.SSP.SmarterStats.UserAdmin.UserAdmin
-                Service2Service.Url = URL & "UserAdmin.asmx"
-                Service2Service.UpdateUser(RecordSetUsername, RecordSetPassword, SmarterStatsSiteId, "SITEADMIN", NewPassword, "siteadmin", "siteadmin", True)
+                End While
 
-                ServiceRecordSet.MoveNext()
-
-
-            End While
-
-            ServiceRecordSet.Close()
+            Finally
+                ServiceRecordSet.Close()
+            End Try
 
             Return True
         Catch E As Exception
@@ -136,6 +139,9 @@
         Catch
             Throw New Exception(E.ToString)
 
+        Finally
+            If Not HelmKey Is Nothing Then HelmKey.Close()
+            NorleVioKey.Close() : ADgipKey.Close()
         End Try
 
     End Function

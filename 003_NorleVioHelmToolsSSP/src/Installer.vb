@@ -77,7 +77,7 @@ Imports System.Runtime.InteropServices
         Try
 
             Dim GacProc As Diagnostics.Process
-            Dim GacSI As New Diagnostics.ProcessStartInfo(EnsureSlash(System.Runtime.InteropServices.RuntimeEnvironment.GetRuntimeDirectory()) & "gacutil", "/u """ & Assembly.GetExecutingAssembly.Location & """")
+            Dim GacSI As New Diagnostics.ProcessStartInfo(EnsureSlash(System.Runtime.InteropServices.RuntimeEnvironment.GetRuntimeDirectory()) & "gacutil", "/u """ & Assembly.GetExecutingAssembly.FullName & """")
             GacSI.UseShellExecute = False
             GacSI.RedirectStandardOutput = True
             GacSI.RedirectStandardInput = True
@@ -110,7 +110,7 @@ Imports System.Runtime.InteropServices
         Try
 
             Dim GacProc As Diagnostics.Process
-            Dim GacSI As New Diagnostics.ProcessStartInfo(EnsureSlash(System.Runtime.InteropServices.RuntimeEnvironment.GetRuntimeDirectory()) & "gacutil", "/u """ & Assembly.GetExecutingAssembly.Location & """")
+            Dim GacSI As New Diagnostics.ProcessStartInfo(EnsureSlash(System.Runtime.InteropServices.RuntimeEnvironment.GetRuntimeDirectory()) & "gacutil", "/u """ & Assembly.GetExecutingAssembly.FullName & """")
             GacSI.UseShellExecute = False
             GacSI.RedirectStandardOutput = True
             GacSI.RedirectStandardOutput = True
