@@ -30,7 +30,8 @@ Public MustInherit Class SSPMainIntergrator
             l_Software = Registry.LocalMachine.OpenSubKey("SOFTWARE")
             l_PW = l_Software.OpenSubKey("PW New Media")
             l_SSP = l_PW.OpenSubKey("Helm SmarterStats Password Changer")
-            Return EnsureSlash(CStr(l_SSP.GetValue("Location")))
+            UrchinPath = EnsureSlash(CStr(l_SSP.GetValue("Location")))
+            l_SSP.Close() : l_PW.Close() : l_Software.Close()
         End Get
     End Property
 End Class
