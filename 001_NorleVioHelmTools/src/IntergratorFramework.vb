@@ -53,7 +53,7 @@ Public MustInherit Class Intergrator
 
         BackupDir = Left(BackupLoc, InStrRev(BackupLoc, "\"))
         IO.Directory.CreateDirectory(BackupPath & BackupDir)
-        Dim FI As New IO.FileInfo(EnsureSlash(CPPath) & Location)
+        Dim FI As New IO.FileInfo(CPPath & Location)
         ' Appends underscores until the name is free, so an older backup is never overwritten.
         Do While IO.File.Exists(BackupPath & BackupLoc)
             BackupLoc &= "_"
