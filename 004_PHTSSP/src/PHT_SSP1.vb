@@ -22,7 +22,7 @@ Public Class PHT_SSP1
 
     Public Overrides Sub Install(ByVal CPPath As String)
         Output("Copying Resources\urchin.asp.....")
-        Dim l_infile As New FileInfo(UrchinPath & "Resources\ssp.asp")
+        Dim l_infile As New FileInfo(ProductPath & "Resources\ssp.asp")
         ' The True argument overwrites an existing copy, so a repeated install replaces the page.
         l_infile.CopyTo(EnsureSlash(CPPath) & "include\ssp.asp", True)
 
@@ -30,7 +30,7 @@ Public Class PHT_SSP1
         CPPath = EnsureSlash(CPPath)
 
         Output("Changing system.asp.....")
-        DoIt(False, CPPath)
+        ChangeSystemAsp(False, CPPath)
     End Sub
 
     Public Overrides Sub Uninstall(ByVal CPPath As String)
@@ -39,11 +39,11 @@ Public Class PHT_SSP1
 
         Output("Changing system.asp.....")
         IO.File.Delete(CPPath & "include\ssp.asp")
-        DoIt(True, CPPath)
+        ChangeSystemAsp(True, CPPath)
     End Sub
 
 
-    Private Function DoIt(ByVal Uninstall As Boolean, ByVal CPPath As String)
+    Private Function ChangeSystemAsp(ByVal Uninstall As Boolean, ByVal CPPath As String)
         SimpleIntergrate("include\system.asp", CPPath, "%>", "<!--#include file=""ssp.asp""-->", Uninstall, False, False)
     End Function
 

@@ -27,7 +27,7 @@ Public Class PHT_SSP2
 
         ' Change the statistics.asp file
         Output("Changing statistics.asp.....")
-        DoIt(False, CPPath)
+        ChangeStatisticsAsp(False, CPPath)
     End Sub
 
     Public Overrides Sub Uninstall(ByVal CPPath As String)
@@ -35,14 +35,14 @@ Public Class PHT_SSP2
 
         ' Revert the changes to the statistics.asp file
         Output("Changing statistics.asp.....")
-        DoIt(True, CPPath)
+        ChangeStatisticsAsp(True, CPPath)
     End Sub
 
-    Private Function DoIt(ByVal Uninstall As Boolean, ByVal CPPath As String)
+    Private Function ChangeStatisticsAsp(ByVal Uninstall As Boolean, ByVal CPPath As String)
         Dim sr As StreamReader
         Dim fi As New FileInfo(EnsureSlash(CPPath) & "statistics.asp")
         sr = New StreamReader(fi.OpenRead)
-        Dim s_2 As String = sr.ReadToEnd
+        Dim Data As String = sr.ReadToEnd
         sr.Close()
 
         Dim l_replace As String = "SSPPage"
@@ -50,19 +50,19 @@ Public Class PHT_SSP2
 
         ' Removing every existing marker, with the line breaks inserted around it, first stops
         ' repeated installs from stacking copies. On uninstall, this removal is the whole change.
-        s_2 = s_2.Replace(vbCrLf & l_replace & vbCrLf, "")
+        Data = Data.Replace(vbCrLf & l_replace & vbCrLf, "")
 
         If Not Uninstall Then
             ' The search text ends in CRLF, so the match becomes "...SMARTERSTATS2)" CRLF CRLF
             ' "SSPPage" CRLF. If no line matches exactly, nothing is inserted.
-            s_2 = s_2.Replace(l_search, l_search & vbCrLf & l_replace & vbCrLf)
+            Data = Data.Replace(l_search, l_search & vbCrLf & l_replace & vbCrLf)
         End If
         ' The backup must happen before Create truncates the original file below.
         Backup("statistics.asp", CPPath)
 
         fi = New FileInfo(EnsureSlash(CPPath) & "statistics.asp")
         Dim sw As New StreamWriter(fi.Create)
-        sw.Write(s_2)
+        sw.Write(Data)
         sw.Close()
     End Function
 

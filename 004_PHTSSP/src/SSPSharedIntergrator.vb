@@ -11,7 +11,7 @@ Public MustInherit Class SSPSharedIntergrator
     Protected Overrides ReadOnly Property BackupPath() As String
         Get
             If _BackupPath Is Nothing Then
-                _BackupPath = UrchinPath & "backups\" & Now.Day & Now.Month & Now.Year & "-" & Now.Hour & Now.Minute & Now.Second & "\"
+                _BackupPath = ProductPath & "backups\" & Now.Day & Now.Month & Now.Year & "-" & Now.Hour & Now.Minute & Now.Second & "\"
                 If Not IO.Directory.Exists(_BackupPath) Then
                     IO.Directory.CreateDirectory(_BackupPath)
                 End If
@@ -24,13 +24,13 @@ Public MustInherit Class SSPSharedIntergrator
     ''' This is read from the registry on each access. The trailing slash lets callers append
     ''' "Resources\..." or "backups\" directly.
     ''' </summary>
-    Protected ReadOnly Property UrchinPath() As String 'Returns the path of the Urchin as string
+    Protected ReadOnly Property ProductPath() As String
         Get
             Dim l_Software, l_PW, l_SSP As RegistryKey
             l_Software = Registry.LocalMachine.OpenSubKey("SOFTWARE")
             l_PW = l_Software.OpenSubKey("PW New Media")
             l_SSP = l_PW.OpenSubKey("Helm SmarterStats Password Changer")
-            UrchinPath = EnsureSlash(CStr(l_SSP.GetValue("Location")))
+            ProductPath = EnsureSlash(CStr(l_SSP.GetValue("Location")))
             l_SSP.Close() : l_PW.Close() : l_Software.Close()
         End Get
     End Property

@@ -3,9 +3,9 @@ Imports NorleVio.HelmTools
 
 
 ''' <summary>
-''' Main-files step. It places ssp_password.asp in the panel root and edits no existing pages.
+''' Main-files step. It places ssp_password.asp in each theme folder and edits no existing pages.
 ''' </summary>
-Public Class PHT_Hex0a
+Public Class PHT_SSPMainFiles
     Inherits SSPMainIntergrator
 
     Public Overrides ReadOnly Property ID() As String
@@ -25,8 +25,8 @@ Public Class PHT_Hex0a
 
         ' Copy ssp_password.asp into the control panel
         Output("Copying Resources\ssp_password.asp.....")
-        Dim l_infile As New FileInfo(UrchinPath & "Resources\ssp_password.asp")
-        ' CPPath already ends in a backslash, so the page lands in the panel root. An earlier copy
+        Dim l_infile As New FileInfo(ProductPath & "Resources\ssp_password.asp")
+        ' CPPath already ends in a backslash, so the page lands in the theme folder. An earlier copy
         ' is overwritten.
         l_infile.CopyTo(CPPath & "ssp_password.asp", True)
     End Sub
