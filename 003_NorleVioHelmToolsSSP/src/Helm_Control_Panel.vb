@@ -27,13 +27,12 @@
             Dim ServiceProperty As Object
             Dim DomainProperty As Object
 
-            Dim RecordSetUsername As String
-            Dim RecordSetPassword As String
+            Dim StatsAdminUsername As String
+            Dim StatsAdminPassword As String
             Dim StatsServerIP As String
             Dim Port As String
             Dim Server As Object
             Dim ProductVersion As String
-            Dim NewVersion As String
 
             Try
                 While Not ServiceRecordSet.EOF
@@ -41,9 +40,9 @@
                     ServiceProperty = CreateObject("HELM.CServiceProperty")
                     DomainProperty = CreateObject("HELM.CDomainProperty")
 
-                    RecordSetUsername = ServiceProperty.SearchValueEx(CInt(ServiceRecordSet("ServiceId").Value()), "StatsAdminUsername")
+                    StatsAdminUsername = ServiceProperty.SearchValueEx(CInt(ServiceRecordSet("ServiceId").Value()), "StatsAdminUsername")
 
-                    RecordSetPassword = ServiceProperty.SearchValueEx(CInt(ServiceRecordSet("ServiceId").Value()), "StatsAdminPassword", , , True)
+                    StatsAdminPassword = ServiceProperty.SearchValueEx(CInt(ServiceRecordSet("ServiceId").Value()), "StatsAdminPassword", , , True)
 
                     Port = ServiceProperty.SearchValueEx(CInt(ServiceRecordSet("ServiceId").Value()), "StatsServerPort")
 
@@ -58,12 +57,12 @@
                     Dim InfoService As New NorleVio.HelmTools.SSP.SmarterStats.ProductInfo.ProductInfo
                     InfoService.Url = URL & "ProductInfo.asmx"
                     Try
-                        ProductVersion = InfoService.GetProductInfo(RecordSetUsername, RecordSetPassword).ProductVersion
+                        ProductVersion = InfoService.GetProductInfo(StatsAdminUsername, StatsAdminPassword).ProductVersion
                     Catch
                         Try
                             URL = "http://" & StatsServerIP & ":" & Port & "/Services/"
                             InfoService.Url = URL & "ProductInfo.asmx"
-                            NewVersion = InfoService.GetProductInfo(RecordSetUsername, RecordSetPassword).ProductVersion
+                            ProductVersion = InfoService.GetProductInfo(StatsAdminUsername, StatsAdminPassword).ProductVersion
 
                         Catch
                             Throw New Exception("Unable to find a working URL!")
@@ -79,7 +78,7 @@
                     Catch
                         Dim SiteAdminService As New NorleVio.HelmTools.SSP.SmarterStats.SiteAdmin.SiteAdmin
                         SiteAdminService.Url = URL & "SiteAdmin.asmx"
-                        Dim SmarterStatsSites As NorleVio.HelmTools.SSP.SmarterStats.SiteAdmin.SiteInfoArrayResult = SiteAdminService.GetAllSites(RecordSetUsername, RecordSetPassword, False)
+                        Dim SmarterStatsSites As NorleVio.HelmTools.SSP.SmarterStats.SiteAdmin.SiteInfoArrayResult = SiteAdminService.GetAllSites(StatsAdminUsername, StatsAdminPassword, False)
                         For Each SiteInfo As NorleVio.HelmTools.SSP.SmarterStats.SiteAdmin.SiteInfo In SmarterStatsSites.Sites
                             If (SiteInfo.DomainName.ToLower = DomainName.ToLower) Then
                                 SmarterStatsSiteId = SiteInfo.SiteID
@@ -91,9 +90,9 @@
                     End Try
 
 
-                    Dim Service2Service As New NorleVio.HelmTools.SSP.SmarterStats.UserAdmin.UserAdmin
-                    Service2Service.Url = URL & "UserAdmin.asmx"
-                    Service2Service.UpdateUser(RecordSetUsername, RecordSetPassword, SmarterStatsSiteId, "SITEADMIN", NewPassword, "siteadmin", "siteadmin", True)
+                    Dim UserAdminService As New NorleVio.HelmTools.SSP.SmarterStats.UserAdmin.UserAdmin
+                    UserAdminService.Url = URL & "UserAdmin.asmx"
+                    UserAdminService.UpdateUser(StatsAdminUsername, StatsAdminPassword, SmarterStatsSiteId, "SITEADMIN", NewPassword, "siteadmin", "siteadmin", True)
 
                     ServiceRecordSet.MoveNext()
 
@@ -119,8 +118,8 @@
 
     Private Function WriteError(ByVal E As Exception)
 
-        Dim ADgipKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE")
-        Dim NorleVioKey As Microsoft.Win32.RegistryKey = ADgipKey.OpenSubKey("PW New Media")
+        Dim SoftwareKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE")
+        Dim NorleVioKey As Microsoft.Win32.RegistryKey = SoftwareKey.OpenSubKey("PW New Media")
         Dim HelmKey As Microsoft.Win32.RegistryKey = NorleVioKey.OpenSubKey("Helm SmarterStats Password Changer")
 
         Try
@@ -141,7 +140,7 @@
 
         Finally
             If Not HelmKey Is Nothing Then HelmKey.Close()
-            NorleVioKey.Close() : ADgipKey.Close()
+            NorleVioKey.Close() : SoftwareKey.Close()
         End Try
 
     End Function

@@ -22,8 +22,8 @@ Imports System.Runtime.InteropServices
         Return Text
     End Function
 
-    Public Overloads Overrides Sub Install(ByVal StateServer As IDictionary)
-        MyBase.Install(StateServer)
+    Public Overloads Overrides Sub Install(ByVal StateSaver As IDictionary)
+        MyBase.Install(StateSaver)
 
         Context.LogMessage("Install Called")
 
@@ -36,7 +36,6 @@ Imports System.Runtime.InteropServices
         GacSI.RedirectStandardInput = True
         GacSI.RedirectStandardError = True
         GacSI.WindowStyle = ProcessWindowStyle.Hidden
-        GacSI.RedirectStandardOutput = True
         GacProc = Diagnostics.Process.Start(GacSI)
         ' Waits for gacutil to finish so the assembly is in the GAC before the COM and COM+ steps
         ' run.
@@ -52,12 +51,12 @@ Imports System.Runtime.InteropServices
         ' steps will not find the application.
         COMP.InstallAssembly(Assembly.GetExecutingAssembly.Location, "Helm SmarterStats Password Changer", Nothing, System.EnterpriseServices.InstallationFlags.Default)
     End Sub
-    Public Overloads Overrides Sub Commit(ByVal StateServer As IDictionary)
-        MyBase.Commit(StateServer)
+    Public Overloads Overrides Sub Commit(ByVal SavedState As IDictionary)
+        MyBase.Commit(SavedState)
         Context.LogMessage("Commit Called")
     End Sub
-    Public Overloads Overrides Sub Uninstall(ByVal StateServer As IDictionary)
-        MyBase.Uninstall(StateServer)
+    Public Overloads Overrides Sub Uninstall(ByVal SavedState As IDictionary)
+        MyBase.Uninstall(SavedState)
         Context.LogMessage("UnInstall Called")
 
         ' Each undo step has its own Try so that one failure, such as a step that never ran, does
@@ -83,14 +82,13 @@ Imports System.Runtime.InteropServices
             GacSI.RedirectStandardInput = True
             GacSI.RedirectStandardError = True
             GacSI.WindowStyle = ProcessWindowStyle.Hidden
-            GacSI.RedirectStandardOutput = True
             GacProc = Diagnostics.Process.Start(GacSI)
             GacProc.WaitForExit()
         Catch
         End Try
     End Sub
-    Public Overloads Overrides Sub Rollback(ByVal StateServer As IDictionary)
-        MyBase.Rollback(StateServer)
+    Public Overloads Overrides Sub Rollback(ByVal SavedState As IDictionary)
+        MyBase.Rollback(SavedState)
         Context.LogMessage("Rollback Called")
 
         ' Rollback repeats the Uninstall steps because Install may have stopped partway through.
@@ -112,7 +110,6 @@ Imports System.Runtime.InteropServices
             Dim GacProc As Diagnostics.Process
             Dim GacSI As New Diagnostics.ProcessStartInfo(EnsureSlash(System.Runtime.InteropServices.RuntimeEnvironment.GetRuntimeDirectory()) & "gacutil", "/u """ & Assembly.GetExecutingAssembly.FullName & """")
             GacSI.UseShellExecute = False
-            GacSI.RedirectStandardOutput = True
             GacSI.RedirectStandardOutput = True
             GacSI.RedirectStandardInput = True
             GacSI.RedirectStandardError = True
