@@ -28,7 +28,7 @@ Public Class InstallLocation
             WhaKey = SoftKey.OpenSubKey("WebHostAutomation")
             HelmKey = WhaKey.OpenSubKey("Helm")
             InstallKey = HelmKey.OpenSubKey("SystemSettings")
-            Installpath = CType(InstallKey.GetValue("InstalLocation"), String)
+            Installpath = InstallKey.GetValue("InstalLocation")
             InstallKey.Close() : HelmKey.Close() : WhaKey.Close() : SoftKey.Close()
             If Not IO.Directory.Exists(Installpath) Then
                 'make sure we are not imposing on someones registry settings

@@ -19,7 +19,7 @@ Public Class Main
     Private CurrentPage As Form
 
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ChangePage(New Welcome)
     End Sub
 
@@ -90,7 +90,7 @@ Public Class Main
         End If
     End Sub
 
-    Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel2.Paint, Panel3.Paint
+    Private Sub Panels_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel2.Paint, Panel3.Paint
         Dim con As Control = sender
         Using LinePen As New Pen(Color.FromArgb(128, 128, 128))
             e.Graphics.DrawLine(LinePen, 0, con.Height - 2, con.Width, con.Height - 2)

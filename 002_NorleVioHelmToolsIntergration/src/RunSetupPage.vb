@@ -77,15 +77,15 @@ Public Class RunSetupPage
     ''' </summary>
     Private Sub StartSetup()
         AddHandler InstallData.Intergrators.OutputText, AddressOf Output
-        Dim Intergrator As String = InstallData.GetData("intergrate")
-        If Intergrator = "auto" Then
+        Dim Choice As String = InstallData.GetData("intergrate")
+        If Choice = "auto" Then
             InstallData.Intergrators.AddAll()
             Me.ItWorked = InstallData.Intergrators.Install(InstallData.GetData("helmpath") & "Control Panel\", InstallData.Locs)
-        ElseIf Intergrator = "custom" Then
+        ElseIf Choice = "custom" Then
             Me.ItWorked = InstallData.Intergrators.Install(InstallData.GetData("helmpath") & "Control Panel\", InstallData.Locs)
-        ElseIf Intergrator = "uninstall" Then
+        ElseIf Choice = "uninstall" Then
             Me.ItWorked = InstallData.Intergrators.UnInstall(InstallData.GetData("helmpath") & "Control Panel\", InstallData.Locs)
-        ElseIf Intergrator = "man" Then
+        ElseIf Choice = "man" Then
 
         End If
         RemoveHandler InstallData.Intergrators.OutputText, AddressOf Output

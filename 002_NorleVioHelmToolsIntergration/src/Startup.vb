@@ -19,17 +19,17 @@ Public Class Startup
             ' process then exits normally.
             Try
 
-                Dim locie As String = COMLine(3).Trim("""")
-                If locie.ToLower = "autodetect" Then
+                Dim HelmPath As String = COMLine(3).Trim("""")
+                If HelmPath.ToLower = "autodetect" Then
                     Dim Key, Key2, Key3, Key4 As RegistryKey
                     Key = Registry.LocalMachine.OpenSubKey("SOFTWARE")
                     Key2 = Key.OpenSubKey("WebHostAutomation")
                     Key3 = Key2.OpenSubKey("Helm")
                     Key4 = Key3.OpenSubKey("SystemSettings")
-                    locie = Key4.GetValue("InstalLocation")
+                    HelmPath = Key4.GetValue("InstalLocation")
                 End If
-                locie = EnsureSlash(locie)
-                GetInstallLocations(locie)
+                HelmPath = EnsureSlash(HelmPath)
+                GetInstallLocations(HelmPath)
                 ' Every module in the given DLL is selected, and no dependency check is made.
                 Dim I As New Intergrators(New IO.FileInfo(COMLine(2)))
                 Dim ix As Intergrator
@@ -37,11 +37,11 @@ Public Class Startup
                     I.SetSelected(ix)
                 Next
                 If COMLine(1).Trim.ToUpper = "INSTALL" Then
-                    I.Install(locie & "Control Panel\", InstallData.Locs)
+                    I.Install(HelmPath & "Control Panel\", InstallData.Locs)
                 End If
                 ' Any verb other than INSTALL or UNINSTALL does nothing.
                 If COMLine(1).Trim.ToUpper = "UNINSTALL" Then
-                    I.UnInstall(locie & "Control Panel\", InstallData.Locs)
+                    I.UnInstall(HelmPath & "Control Panel\", InstallData.Locs)
                 End If
 
             Catch ex As Exception
