@@ -15,7 +15,8 @@ Public MustInherit Class Intergrator
     Private Dep As ArrayList
 
     ''' <summary>
-    ''' Friend, so only this assembly can derive add-ons.
+    ''' Friend, so only this assembly derives from Intergrator itself; add-ons derive from
+    ''' MainIntergrator or SharedIntergrator.
     ''' </summary>
     Friend Sub New()
         Dep = New ArrayList
