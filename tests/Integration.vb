@@ -1,7 +1,7 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' What intergrating pht_ssp must do to a copy of the Helm stand-in (jobs 8 to 11).
+''' What intergrating pht_ssp must do to a copy of the Helm stand-in.
 ''' </summary>
 Module Integration
 
