@@ -13,7 +13,7 @@ key() { # key <key under HKEY_LOCAL_MACHINE, in lower case> <value name> <data>
 if [ ! -d "$HELMTOOLS" ]; then
 	mkdir -p "$HELMTOOLS"
 	cp -r stubs/Helm "$HELMTOOLS/Helm"
-	cp -r 004_PHTSSP/src/bin/Debug/net48 "$HELMTOOLS/product"
+	cp -r PHTSSP/src/bin/Debug/net48 "$HELMTOOLS/product"
 	cp stubs/StatsServer/stats.xml "$HELMTOOLS/stats.xml"
 	key "software/webhostautomation/helm/systemsettings" InstalLocation "$HELMTOOLS/Helm/"
 	key "software/pw new media/helmtools/products" "Helm SmarterStats Password Changer" "$HELMTOOLS/product/"

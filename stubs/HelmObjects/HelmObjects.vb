@@ -1,7 +1,7 @@
 ' Stand-in for Helm's COM objects HELM.CDomain, HELM.CStatsInstal, HELM.CService,
 ' HELM.CServiceProperty and HELM.CDomainProperty, with only the members that the password
-' changer (003) calls. Helm is a host program and is not rebuilt: these classes answer from
-' helm.xml in the program's folder.
+' changer (NorleVioHelmToolsSSP) calls. Helm is a host program and is not rebuilt: these
+' classes answer from helm.xml in the program's folder.
 
 ''' <summary>
 ''' The rows of the data file: each element is a record and its attributes are its fields.

@@ -1,8 +1,8 @@
 ' Stand-in for the statistics server's SOAP services: an HTTP server on the address and port that
-' stats.xml names, answering the three operations the password changer (003) calls:
-' ProductInfo.asmx GetProductInfo, SiteAdmin.asmx GetAllSites and UserAdmin.asmx UpdateUser. Its
-' sites and users are kept in stats.xml, or in the file given as the first argument, and every call
-' checks the admin user name and password stored there.
+' stats.xml names, answering the three operations the password changer (NorleVioHelmToolsSSP)
+' calls: ProductInfo.asmx GetProductInfo, SiteAdmin.asmx GetAllSites and UserAdmin.asmx
+' UpdateUser. Its sites and users are kept in stats.xml, or in the file given as the first
+' argument, and every call checks the admin user name and password stored there.
 ' Usage: mono StatsServer.exe [data file]
 
 Public Module StatsServer
