@@ -17,6 +17,8 @@ Public Class Main
     End Sub
 
     Private CurrentPage As Form
+    ' One delegate for GoNext, so RemoveHandler finds the handler that AddHandler added.
+    Private GoNextHandler As SetupPage.GoNextEventHandler = AddressOf GoNext
 
 
     Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -36,7 +38,7 @@ Public Class Main
         Me.SuspendLayout()
         If Not CurrentPage Is Nothing Then
             Me.Controls.Remove(CurrentPage)
-            RemoveHandler CType(CurrentPage, SetupPage).GoNext, AddressOf GoNext
+            RemoveHandler CType(CurrentPage, SetupPage).GoNext, GoNextHandler
             ' The old page is kept only if it is shown again or the new page can go back to it.
             If Not CurrentPage Is NewPage AndAlso Not CurrentPage Is CType(NewPage, SetupPage).GetLastPage Then CurrentPage.Dispose()
         End If
@@ -57,7 +59,7 @@ Public Class Main
             Button3.Text = "Next"
         End If
         ' Lets a page move the wizard on by itself by raising GoNext.
-        AddHandler ws.GoNext, AddressOf GoNext
+        AddHandler ws.GoNext, GoNextHandler
         Me.ResumeLayout()
         NewPage.Show()
         CurrentPage = NewPage
